@@ -20,12 +20,12 @@ Partial Public Class Form1
         reg = Registry.LocalMachine.OpenSubKey("Software\Drametor\" & Application.ProductName, True)
         If reg Is Nothing Then
             reg = Registry.LocalMachine.CreateSubKey("Software\Drametor\" & Application.ProductName)
-            pth = "C:\"
+            pth = Directory.GetDirectoryRoot(Application.StartupPath)
         Else
             'Naètení z registrù
             nacti_registry()
             ' The stored folder may no longer exist, so it falls back to the drive root.
-            If Not Directory.Exists(pth) Then pth = "C:\"
+            If Not Directory.Exists(pth) Then pth = Directory.GetDirectoryRoot(Application.StartupPath)
         End If
         reg.SetValue("ProgramPath", Application.ExecutablePath)
         'Naètení složky/obrázkù
@@ -97,12 +97,12 @@ Partial Public Class Form1
         ' current pth.
         If slozka <> Nothing Then
             If slozka = ".." Then
-                ' Going up drops the trailing backslash first, so that the last segment is the
+                ' Going up drops the trailing separator first, so that the last segment is the
                 ' folder being left. For example, "C:\Foto\Leto\" gives lvPredchozi "Leto" and
                 ' cesta "C:\Foto\".
-                If pth.Substring(pth.Length - 1) = "\" Then pth = pth.Substring(0, pth.Length - 1)
-                lvPredchozi = pth.Substring(pth.LastIndexOf("\") + 1)
-                cesta = pth.Substring(0, pth.LastIndexOf("\") + 1)
+                If pth.Substring(pth.Length - 1) = Path.DirectorySeparatorChar Then pth = pth.Substring(0, pth.Length - 1)
+                lvPredchozi = pth.Substring(pth.LastIndexOf(Path.DirectorySeparatorChar) + 1)
+                cesta = pth.Substring(0, pth.LastIndexOf(Path.DirectorySeparatorChar) + 1)
             Else
                 ' This plain concatenation expects pth to end with a backslash, as "C:\" and the
                 ' paths built here do.

@@ -214,7 +214,7 @@ Partial Public Class Form1
     Private Sub tmr_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmr.Tick
         If imgPos <= lvImage.Items.Count - 1 Then
             If ((existujici_soubory.Count = 0 And Not file_overwrite) Or (existujici_soubory.Count > 0 And (file_overwrite And existujici_soubory.BinarySearch(lvImage.Items.Item(imgPos).Text) >= 0) Or Not file_overwrite And existujici_soubory.BinarySearch(lvImage.Items.Item(imgPos).Text) < 0)) Then
-                If zmensuje_se Then proved_upravu(lvImage.Items.Item(imgPos).Name, stPath.Text & "miniatury\" & lvImage.Items.Item(imgPos).Text, "")
+                If zmensuje_se Then proved_upravu(lvImage.Items.Item(imgPos).Name, Path.Combine(stPath.Text, "miniatury", lvImage.Items.Item(imgPos).Text), "")
                 If rozraduje_se Then rozrad()
             End If
             stStatFiles.Text = imgPos + 1 & "/" & lvImage.Items.Count

@@ -98,9 +98,9 @@ Partial Public Class Form1
             If IsNumeric(txtDescW.Text) Then wdt = txtDescW.Text
             If IsNumeric(txtDescH.Text) Then hgt = txtDescH.Text
             If (cbBasSize.SelectedIndex = 0) Or (cbBasSize.SelectedIndex > 0 And (wdt > 0 Or hgt > 0)) Then
-                proved_upravu(lvImage.FocusedItem.Name, Application.CommonAppDataPath & "\$preview.jpg", "preview")
+                proved_upravu(lvImage.FocusedItem.Name, Path.Combine(Application.CommonAppDataPath, "$preview.jpg"), "preview")
                 frmPrev.Show()
-                frmPrev.PictureBox1.ImageLocation = Application.CommonAppDataPath & "\$preview.jpg"
+                frmPrev.PictureBox1.ImageLocation = Path.Combine(Application.CommonAppDataPath, "$preview.jpg")
             Else
                 MessageBox.Show("Nejprve zadejte alespoň jeden rozměr!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If

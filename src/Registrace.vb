@@ -38,7 +38,7 @@ Module Registrace
 
     Private Function reg_zklat(ByVal str As String, ByVal pocet As Integer)
         If str.Length < pocet Then
-            str.PadRight(pocet, "0"c)
+            str = str.PadRight(pocet, "0"c)
         Else
             str = Mid(str, 1, pocet)
         End If
@@ -188,7 +188,7 @@ Module Registrace
                 sum += CInt(Mid(str, i, 1)) * _program.P.klic
             End If
         Next
-        Dim hh As String = StrReverse(sum * _program.P.id_programu)
+        Dim hh As String = StrReverse(CLng(sum) * _program.P.id_programu)
         Return reg_zklat(hh, 10)
     End Function
     Public Function anr(ByVal str As String) As String

@@ -24,6 +24,45 @@ Public Class register
         AddHandler Load, AddressOf register_Load
     End Sub
 
+    Private Sub register_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        lblName.Text = Application.ProductName
+        lblVer.Text = _program.P.verze
+        Dim slozka As String = Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)).FullName
+        _program.P.reg_file_sys = Path.Combine(slozka, _program.P.pid & ".sys")
+        _program.P.reg_file_prg = Path.Combine(slozka, _program.P.pid & ".prg")
+        fp = _program.P.reg_file_sys : pf = _program.P.reg_file_prg
+        reg2 = Registry.ClassesRoot.CreateSubKey(_program.P.reg_CR_key)
+        str_key_reg = reg2.GetValue(_program.P.reg_var_gulf, "")
+        If str_key_reg = "" Then
+            ' První spuštění; existují-li už oba soubory, jde o smazané registry a fexists(0) blokuje.
+            datum = Today
+            str_key = Registrace.md5(Now.Ticks.ToString, typ_kodu.reg_cislo)
+            fexists(0)
+            reg2.SetValue(_program.P.reg_var_gulf, str_key)
+            reg2.SetValue(_program.P.reg_var_template, datum.Ticks.ToString)
+        Else
+            str_key = str_key_reg
+            datum = New Date(CLng(reg2.GetValue(_program.P.reg_var_template)))
+        End If
+        fls()
+        txtReg.Text = str_key
+        ann = Registrace.an(str_key)
+        If reg2.GetValue(_program.P.reg_var_filesystem, "") = Registrace.anr(ann) Then
+            pl()
+            Exit Sub
+        End If
+        Dim dny As Integer = 10 - DateDiff(DateInterval.Day, datum, Today)
+        If blok Or dny <= 0 Or Today.Ticks < CLng(R(0, 3)) Or Today.Ticks < CLng(R(1, 3)) Or R(0, 4) = "1" Or R(1, 4) = "1" Then
+            stav(0)
+            cmdPlay.Enabled = False
+            _program.P.blok()
+            str_wr_bl = "1"
+            fexists(2)
+        Else
+            stav(dny)
+        End If
+    End Sub
+
     ''' <summary>
     ''' ProgressBar1.Maximum is 10, so num must be 0 to 10 or setting Value throws.
     ''' </summary>

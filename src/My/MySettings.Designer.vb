@@ -40,4 +40,14 @@ Namespace My
             End Get
         End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.ImageResizer.My.MySettings
+            Get
+                Return Global.ImageResizer.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
