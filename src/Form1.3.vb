@@ -435,6 +435,9 @@ Partial Public Class Form1
             If zmensuje_se Then lblProgress.Text = "Probíhá hromadná úprava"
             If rozraduje_se Then lblProgress.Text = "Probíhá rozřazování"
             cmdPlay.Text = "Zastavit"
+            ' tmr_Tick looks names up with BinarySearch, which needs them sorted; the folder's own order
+            ' is not sorted on every file system.
+            existujici_soubory.Sort()
             cmdPrev.Enabled = False : ToolImage.Enabled = False : ToolFile.Enabled = False
             ' The output folder is created once at start, before any tick saves into it.
             If zmensuje_se Then If Not IO.Directory.Exists(stPath.Text & "miniatury") Then IO.Directory.CreateDirectory(stPath.Text & "miniatury")

@@ -379,6 +379,7 @@ Partial Public Class Form1
 
         End Select
         lblWJ.Text = cbSizeProc.Items(cbSizeProc.SelectedIndex)
+        reg.SetValue("Unit", cbSizeProc.SelectedIndex)
     End Sub
 
     ''' <summary>

@@ -6,11 +6,22 @@ Imports Microsoft.Win32
 ''' Kroky, které testy sdílejí: nová instalace, start programu tak, jak ho spojí My.MyApplication,
 ''' odpovědi na modální okna a složka s obrázky.
 ''' </summary>
+Public MustInherit Class TestProgramu
+    Implements IDisposable
+
+    Protected Sub New()
+        NovaInstalace()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList : f.Dispose() : Next
+    End Sub
+End Class
+
 Module Pomocnik
     Public Const KlicProgramu As String = "Software\Drametor\ImageResizer"
 
     Public Sub NovaInstalace()
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList : f.Dispose() : Next
         Registry.ClassesRoot.DeleteSubKeyTree(_program.P.reg_CR_key, False)
         Registry.LocalMachine.DeleteSubKeyTree("Software\Drametor", False)
         If _program.P.reg_file_sys <> "" Then File.Delete(_program.P.reg_file_sys) : File.Delete(_program.P.reg_file_prg)
@@ -39,19 +50,21 @@ Module Pomocnik
 
     ''' <summary>
     ''' Provede akci a po řadě odpoví na modální okna, která otevře: DialogResult tlačítkem, text
-    ''' zapsáním do pole a OK, bez odpovědi OK. Vrátí texty zobrazených zpráv.
+    ''' zapsáním do pole a OK, akce nad otevřeným oknem a OK, bez odpovědi OK. Vrátí texty zobrazených zpráv.
     ''' </summary>
     Public Function Odpovidej(ByVal akce As Action, ByVal ParamArray odpovedi() As Object) As List(Of String)
         Dim zpravy As New List(Of String), fronta As New Queue(Of Object)(odpovedi)
-        Dim t As New Timer With {.Interval = 30}
+        Dim t As New Timer With {.Interval = 30}, odpovezeno As New HashSet(Of Form)
         AddHandler t.Tick, Sub()
+                               odpovezeno.RemoveWhere(Function(o) Not o.Visible)
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If f.Modal AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
+                                   If f.Modal AndAlso f.Visible AndAlso odpovezeno.Add(f) Then
                                        Dim text = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                        If text IsNot Nothing Then zpravy.Add(text.GetValue(f))
                                        Dim odpoved As Object = If(fronta.Count > 0, fronta.Dequeue, DialogResult.OK)
+                                       If TypeOf odpoved Is Action(Of Form) Then DirectCast(odpoved, Action(Of Form))(f) : odpoved = DialogResult.OK
                                        If TypeOf odpoved Is String Then f.Controls.OfType(Of TextBox).First.Text = odpoved : odpoved = DialogResult.OK
-                                       f.DialogResult = odpoved
+                                       f.DialogResult = DialogResult.None : f.DialogResult = odpoved
                                    End If
                                Next
                            End Sub
@@ -64,8 +77,8 @@ Module Pomocnik
         Return zpravy
     End Function
 
-    Public Sub Cekej(ByVal podminka As Func(Of Boolean))
-        Dim konec As Date = Now.AddSeconds(30)
+    Public Sub Cekej(ByVal podminka As Func(Of Boolean), Optional ByVal sekundy As Integer = 30)
+        Dim konec As Date = Now.AddSeconds(sekundy)
         Do Until podminka() OrElse Now > konec
             Application.DoEvents() : Threading.Thread.Sleep(5)
         Loop

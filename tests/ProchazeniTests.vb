@@ -1,11 +1,9 @@
 Imports System.IO
 
 Public Class ProchazeniTests
-    Private ReadOnly slozka As String = SlozkaSObrazky()
+    Inherits TestProgramu
 
-    Public Sub New()
-        NovaInstalace()
-    End Sub
+    Private ReadOnly slozka As String = SlozkaSObrazky()
 
     Private Shared Function Texty(ByVal seznam As ListView) As String()
         Return seznam.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t, StringComparer.Ordinal).ToArray

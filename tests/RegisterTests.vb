@@ -1,9 +1,8 @@
+Imports System.IO
 Imports Microsoft.Win32
 
 Public Class RegisterTests
-    Public Sub New()
-        NovaInstalace()
-    End Sub
+    Inherits TestProgramu
 
     <Fact>
     Public Sub NovaInstalaceUkazeDesetDnuAPokracovaniOtevreSlozku()
@@ -37,7 +36,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub PoDesetiDnechNeboPoSmazaniRegistruJeZablokovano()
+    Public Sub PoDesetiDnechPoSmazaniRegistruNeboSHodinamiVzadJeZablokovano()
         Spust().Close()
         Dim trial As RegistryKey = Registry.ClassesRoot.OpenSubKey(_program.P.reg_CR_key, True)
         trial.SetValue(_program.P.reg_var_template, Today.AddDays(-11).Ticks.ToString)
@@ -51,6 +50,13 @@ Public Class RegisterTests
         r = Spust()
         Assert.Equal("Zbývá 0 dnů", r.lblDay.Text)
         Assert.False(r.cmdPlay.Enabled)
+        Assert.False(Spust().cmdPlay.Enabled)
+
+        ' Dnešek před datem, které soubory naposledy zapsaly (pozice 238, 18 číslic pozpátku).
+        NovaInstalace()
+        Spust().Close()
+        Dim zaznam As String = File.ReadAllText(_program.P.reg_file_sys)
+        File.WriteAllText(_program.P.reg_file_sys, zaznam.Substring(0, 237) & StrReverse(Today.AddDays(1).Ticks.ToString) & zaznam.Substring(255))
         Assert.False(Spust().cmdPlay.Enabled)
     End Sub
 
