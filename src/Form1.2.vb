@@ -28,11 +28,11 @@ Partial Public Class Form1
             If Not Directory.Exists(pth) Then pth = Directory.GetDirectoryRoot(Application.StartupPath)
         End If
         reg.SetValue("ProgramPath", Application.ExecutablePath)
+        'Naètení z registû
+        inicializace()
         'Naètení složky/obrázkù
         nacti("", nacti_typ.Vse)
         tt.SetToolTip(lblInfo, "Otevřít")
-        'Naètení z registû
-        inicializace()
     End Sub
     Private Sub inicializace()
         Try

@@ -45,6 +45,8 @@ Public Class ProchazeniTests
     <Fact>
     Public Sub NahledUkazeObrazekAJehoUdaje()
         Dim f As Form1 = Pokracuj(slozka)
+        Assert.Equal(f.lvImage.Items(0).Text, f.lblInfo.Text)
+        Assert.EndsWith(" px", f.lblInfoDim.Text)
         Dim land As ListViewItem = f.lvImage.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "land.jpg")
         land.Focused = True : land.Selected = True
         Vyvolej(f.lvImage, "Click", EventArgs.Empty)
