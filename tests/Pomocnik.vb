@@ -2,10 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports Microsoft.Win32
 
-''' <summary>
-''' Kroky, které testy sdílejí: nová instalace, start programu tak, jak ho spojí My.MyApplication,
-''' odpovědi na modální okna a složka s obrázky.
-''' </summary>
+''' <summary>Každý test začíná novou instalací a zavře po sobě okna programu.</summary>
 Public MustInherit Class TestProgramu
     Implements IDisposable
 
@@ -18,6 +15,10 @@ Public MustInherit Class TestProgramu
     End Sub
 End Class
 
+''' <summary>
+''' Kroky, které testy sdílejí: nová instalace, start programu tak, jak ho spojí My.MyApplication,
+''' odpovědi na modální okna a složka s obrázky.
+''' </summary>
 Module Pomocnik
     Public Const KlicProgramu As String = "Software\Drametor\ImageResizer"
 

@@ -154,7 +154,7 @@ Public Class UpravyTests
         f.clr.Color = Color.Lime : Odpovidej(Sub() f.btnFontColor.PerformClick())
         f.clr.Color = Color.Yellow : Odpovidej(Sub() f.cmdPodkladBarva.PerformClick())
         f.tbARBack.PerformClick()
-        Velikost(f, 1, 1, "50", "")
+        Velikost(f, 1, 1, "50", "40")
         f.cbQuality.SelectedIndex = 1
         Davka(f)
         f.Close()
@@ -167,7 +167,7 @@ Public Class UpravyTests
         Assert.Equal({Color.Red.ToArgb, Color.Lime.ToArgb, Color.Yellow.ToArgb}, {f.cmdColor.BackColor.ToArgb, f.btnFontColor.BackColor.ToArgb, f.cmdPodkladBarva.BackColor.ToArgb})
         Assert.True(f.tbARBack.Checked)
         Assert.Equal({1, 1, 1}, {f.cbBasSize.SelectedIndex, f.cbSizeProc.SelectedIndex, f.cbQuality.SelectedIndex})
-        Assert.Equal("50", f.txtDescW.Text)
+        Assert.Equal({"50", "40"}, {f.txtDescW.Text, f.txtDescH.Text})
     End Sub
 
     <Fact>
