@@ -78,6 +78,14 @@ Module Pomocnik
         Return zpravy
     End Function
 
+    ''' <summary>Spustí dávku nebo rozřazení a čeká, až doběhne ("Spustit" se vrátí); odpovědi jako Odpovidej.</summary>
+    Public Function Dobehni(ByVal f As Form1, ByVal spust As Action, ByVal ParamArray odpovedi() As Object) As List(Of String)
+        Return Odpovidej(Sub()
+                             spust()
+                             Cekej(Function() f.cmdPlay.Text = "Spustit")
+                         End Sub, odpovedi)
+    End Function
+
     Public Sub Cekej(ByVal podminka As Func(Of Boolean), Optional ByVal sekundy As Integer = 30)
         Dim konec As Date = Now.AddSeconds(sekundy)
         Do Until podminka() OrElse Now > konec

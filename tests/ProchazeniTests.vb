@@ -104,10 +104,7 @@ Public Class ProchazeniTests
     <Fact>
     Public Sub RozrazeniNaVyskuANaSirku()
         Dim f As Form1 = Pokracuj(slozka)
-        Odpovidej(Sub()
-                      f.tbOnWdtHgt.PerformClick()
-                      Cekej(Function() f.cmdPlay.Text = "Spustit")
-                  End Sub)
+        Dobehni(f, AddressOf f.tbOnWdtHgt.PerformClick)
         Assert.True(File.Exists(slozka & "Na šířku" & Path.DirectorySeparatorChar & "land.jpg"))
         Assert.True(File.Exists(slozka & "Na výšku" & Path.DirectorySeparatorChar & "port.png"))
         Assert.Equal({"sq.bmp"}, Texty(f.lvImage))
@@ -117,10 +114,7 @@ Public Class ProchazeniTests
         Dim zpravy As List(Of String) = Odpovidej(Sub() f.tbOnWdtHgt.PerformClick(), DialogResult.Cancel)
         Assert.StartsWith("Ve složce miniatury 1 soubor již existuje.", zpravy.Single)
         Assert.True(File.Exists(slozka & "land.jpg"))
-        Odpovidej(Sub()
-                      f.tbOnWdtHgt.PerformClick()
-                      Cekej(Function() f.cmdPlay.Text = "Spustit")
-                  End Sub, DialogResult.Yes)
+        Dobehni(f, AddressOf f.tbOnWdtHgt.PerformClick, DialogResult.Yes)
         Assert.False(File.Exists(slozka & "land.jpg"))
         Assert.Equal(New Size(40, 30), Rozmer(slozka & "Na šířku" & Path.DirectorySeparatorChar & "land.jpg"))
     End Sub

@@ -9,10 +9,7 @@ Public Class UpravyTests
     Private ReadOnly miniatury As String = slozka & "miniatury" & Path.DirectorySeparatorChar
 
     Private Shared Function Davka(ByVal f As Form1, ByVal ParamArray odpovedi() As Object) As List(Of String)
-        Return Odpovidej(Sub()
-                             f.cmdPlay.PerformClick()
-                             Cekej(Function() f.cmdPlay.Text = "Spustit")
-                         End Sub, odpovedi)
+        Return Dobehni(f, AddressOf f.cmdPlay.PerformClick, odpovedi)
     End Function
 
     Private Shared Sub Velikost(ByVal f As Form1, ByVal volba As Integer, ByVal jednotka As Integer, ByVal w As String, ByVal h As String)
