@@ -361,9 +361,10 @@ Partial Public Class Form1
                 If profil_count > 0 Then
                     ' Profile fields used here are 1 width, 2 height, 3 unit ("%" or otherwise px)
                     ' and 4 quality index.
-                    If profil(cbBasSize.SelectedIndex - cb_vlastni_od)(3) = "%" Then
+                    ' At start the unit list is still empty; inicializace then restores the stored unit.
+                    If cbSizeProc.Items.Count > 0 And profil(cbBasSize.SelectedIndex - cb_vlastni_od)(3) = "%" Then
                         cbSizeProc.SelectedIndex = 1
-                    Else
+                    ElseIf cbSizeProc.Items.Count > 0 Then
                         cbSizeProc.SelectedIndex = 0
                     End If
                     ' A stored quality index outside the list is ignored and the current quality

@@ -393,6 +393,8 @@ Partial Public Class Form1
                 If i <> cbBasSize.SelectedIndex - cb_vlastni_od Then str &= IIf(str = Nothing, "", "|") & String.Join(",", profil(i))
             Next
             reg.SetValue("Profiles", str)
+            ' The stored size choice may be the deleted profile, which nacti_profily could not select.
+            reg.SetValue("ImageSizeType", 0)
             nacti_profily(str)
 
             ' Indices shift after the rebuild, so the selection falls back to "- Původní -".

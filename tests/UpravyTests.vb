@@ -125,6 +125,14 @@ Public Class UpravyTests
         Odpovidej(Sub() f.cmdProfilSave.PerformClick(), "mala")
         Assert.Equal("mala", f.cbBasSize.Items(f.cbBasSize.Items.Count - 1))
         Assert.Equal("mala,100,80,px,2", Nastaveni("Profiles"))
+        Davka(f)
+        f.Close()
+
+        Assert.Empty(Odpovidej(Sub() f = Pokracuj()))
+        Assert.Equal("mala", f.cbBasSize.Text)
+        Assert.Equal({"100", "80", "px", "Vysoká"}, {f.txtDescW.Text, f.txtDescH.Text, f.cbSizeProc.Text, f.cbQuality.Text})
+        Davka(f, DialogResult.Yes)
+        Assert.Equal(New Size(48, 80), Rozmer(miniatury & "port.png"))
 
         Assert.Equal("Uložit", f.cmdProfilSave.Text)
         f.txtDescW.Text = "150"
