@@ -99,10 +99,11 @@ Partial Public Class Form1
             If slozka = ".." Then
                 ' Going up drops the trailing separator first, so that the last segment is the
                 ' folder being left. For example, "C:\Foto\Leto\" gives lvPredchozi "Leto" and
-                ' cesta "C:\Foto\".
-                If pth.Substring(pth.Length - 1) = Path.DirectorySeparatorChar Then pth = pth.Substring(0, pth.Length - 1)
-                lvPredchozi = pth.Substring(pth.LastIndexOf(Path.DirectorySeparatorChar) + 1)
-                cesta = pth.Substring(0, pth.LastIndexOf(Path.DirectorySeparatorChar) + 1)
+                ' cesta "C:\Foto\". pth itself keeps it, in case the parent can't be read.
+                cesta = pth
+                If cesta.Substring(cesta.Length - 1) = Path.DirectorySeparatorChar Then cesta = cesta.Substring(0, cesta.Length - 1)
+                lvPredchozi = cesta.Substring(cesta.LastIndexOf(Path.DirectorySeparatorChar) + 1)
+                cesta = cesta.Substring(0, cesta.LastIndexOf(Path.DirectorySeparatorChar) + 1)
             Else
                 ' This plain concatenation expects pth to end with a backslash, as "C:\" and the
                 ' paths built here do.
@@ -129,7 +130,7 @@ Partial Public Class Form1
                     d_item.Focused = True : d_item.Selected = True : lvSel = True
                 End If
             Next dr
-            If lvSel = False Then lv.Items(0).Focused = True
+            If lvSel = False And lv.Items.Count > 0 Then lv.Items(0).Focused = True
             lblFolderCount.Text = sklon(lv.Items.Count, "složka")
             stPath.Text = pth
             reg.SetValue("LastPath", pth)

@@ -163,7 +163,7 @@ Partial Public Class Form1
         ' drawn inset by the border width on every side, and the output keeps newDim. For example,
         ' 800x600 with border 10 draws the picture at 780x580 starting at (10, 10).
         If chkOkraj.Checked And IsNumeric(txtOkrajWdt.Text) Then
-            tG.FillRectangle(New SolidBrush(cmdColor.BackColor), 0, 0, img.Width, img.Height)
+            tG.FillRectangle(New SolidBrush(cmdColor.BackColor), 0, 0, newDim(0), newDim(1))
             tG.DrawImage(img, CInt(txtOkrajWdt.Text), CInt(txtOkrajWdt.Text), newDim(0) - CInt(CDbl(txtOkrajWdt.Text) * 2), newDim(1) - CInt(CDbl(txtOkrajWdt.Text) * 2))
         Else
             tG.DrawImage(img, 0, 0, newDim(0), newDim(1))
@@ -203,6 +203,7 @@ Partial Public Class Form1
         End If
 
         newImg.Save(vystup, jpgEncoder, myEncoderParameters)
+        tG.Dispose()
         newImg.Dispose()
         ' Disposing img releases the lock GDI+ keeps on a file opened through New Bitmap(path).
         img.Dispose()
@@ -213,7 +214,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub tmr_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmr.Tick
         If imgPos <= lvImage.Items.Count - 1 Then
-            If ((existujici_soubory.Count = 0 And Not file_overwrite) Or (existujici_soubory.Count > 0 And (file_overwrite And existujici_soubory.BinarySearch(lvImage.Items.Item(imgPos).Text) >= 0) Or Not file_overwrite And existujici_soubory.BinarySearch(lvImage.Items.Item(imgPos).Text) < 0)) Then
+            If ((existujici_soubory.Count = 0 And Not file_overwrite) Or (existujici_soubory.Count > 0 And file_overwrite Or Not file_overwrite And existujici_soubory.BinarySearch(lvImage.Items.Item(imgPos).Text) < 0)) Then
                 If zmensuje_se Then proved_upravu(lvImage.Items.Item(imgPos).Name, Path.Combine(stPath.Text, "miniatury", lvImage.Items.Item(imgPos).Text), "")
                 If rozraduje_se Then rozrad()
             End If
@@ -261,6 +262,7 @@ Partial Public Class Form1
         Dim Cwidth As Integer = img.Width
         ' The stream is closed before the move, since an open handle on the source would make
         ' File.Move fail.
+        img.Dispose()
         fs.Close()
         If Cwidth > Cheight Then
             ' File.Move does not replace an existing target, so the old file is deleted first when
@@ -294,25 +296,27 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub SHOWimgPrev()
         Try
-            Dim fs As New FileStream(lvImage.FocusedItem.Name, FileMode.Open)
-            Dim FI As New FileInfo(lvImage.FocusedItem.Name)
-            Dim imgo As Bitmap = New Bitmap(fs)
-            Dim imgo2 As New Bitmap(200, 150)
-            Dim G As Graphics = Graphics.FromImage(imgo2)
-            Dim newMout() As Integer = upravit_velikost(imgo.Width, imgo.Height, 200, 150, imgo.HorizontalResolution, imgo.VerticalResolution, False)
-            Dim newM() As Integer = upravit_velikost(imgo.Width, imgo.Height, 200, 150, imgo.HorizontalResolution, imgo.VerticalResolution, False)
-            Dim imgo3 As New Bitmap(newM(0), newM(1))
-            Dim G2 As Graphics = Graphics.FromImage(imgo3)
-            G2.CompositingQuality = CompositingQuality.HighSpeed
-            G2.InterpolationMode = InterpolationMode.High
-            G2.DrawImage(imgo, 0, 0, newM(0), newM(1))
-            picPreview.Image = imgo3
-            lblInfo.Text = lvImage.FocusedItem.Text
-            lblInfoDim.Text = imgo.Width & " x " & imgo.Height & " px"
-            lblInfoRes.Text = imgo.HorizontalResolution & " dpi"
-            lblInfoSize.Text = fsize(FI.Length)
-            lblInfoCreated.Text = FI.CreationTime.ToString("d.M.yyyy HH:mm")
-            fs.Close()
+            Using fs As New FileStream(lvImage.FocusedItem.Name, FileMode.Open)
+                Dim FI As New FileInfo(lvImage.FocusedItem.Name)
+                Dim imgo As Bitmap = New Bitmap(fs)
+                Dim imgo2 As New Bitmap(200, 150)
+                Dim G As Graphics = Graphics.FromImage(imgo2)
+                Dim newMout() As Integer = upravit_velikost(imgo.Width, imgo.Height, 200, 150, imgo.HorizontalResolution, imgo.VerticalResolution, False)
+                Dim newM() As Integer = upravit_velikost(imgo.Width, imgo.Height, 200, 150, imgo.HorizontalResolution, imgo.VerticalResolution, False)
+                Dim imgo3 As New Bitmap(newM(0), newM(1))
+                Dim G2 As Graphics = Graphics.FromImage(imgo3)
+                G2.CompositingQuality = CompositingQuality.HighSpeed
+                G2.InterpolationMode = InterpolationMode.High
+                G2.DrawImage(imgo, 0, 0, newM(0), newM(1))
+                If picPreview.Image IsNot Nothing Then picPreview.Image.Dispose()
+                picPreview.Image = imgo3
+                lblInfo.Text = lvImage.FocusedItem.Text
+                lblInfoDim.Text = imgo.Width & " x " & imgo.Height & " px"
+                lblInfoRes.Text = imgo.HorizontalResolution & " dpi"
+                lblInfoSize.Text = fsize(FI.Length)
+                lblInfoCreated.Text = FI.CreationTime.ToString("d.M.yyyy HH:mm")
+                G.Dispose() : G2.Dispose() : imgo2.Dispose() : imgo.Dispose()
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Chyba", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -387,10 +391,10 @@ Partial Public Class Form1
             If lvImage.Items.Count > 0 Then
                 If Not zmensuje_se Then
                     wdt = 0 : hgt = 0
-                    ' An empty field counts as 0, which upravit_velikost treats as "derive from
-                    ' the other side".
-                    If Not txtDescW.Text = Nothing Then wdt = CInt(txtDescW.Text)
-                    If Not txtDescH.Text = Nothing Then hgt = CInt(txtDescH.Text)
+                    ' An empty or non-numeric field counts as 0, which upravit_velikost treats as
+                    ' "derive from the other side".
+                    If IsNumeric(txtDescW.Text) Then wdt = CInt(txtDescW.Text)
+                    If IsNumeric(txtDescH.Text) Then hgt = CInt(txtDescH.Text)
                     ' A resize needs at least one dimension. Original size (index 0) needs none.
                     If cbBasSize.SelectedIndex = 0 Or (cbBasSize.SelectedIndex > 0 And (wdt > 0 Or hgt > 0)) Then
 
@@ -420,6 +424,7 @@ Partial Public Class Form1
 
                         Else
                             MessageBox.Show("Maximálně 100%", System.Windows.Forms.Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            existujici_soubory.Clear() : file_overwrite = False
                         End If
                     Else
                         MessageBox.Show("Nejprve zadejte alespoň jeden rozměr!", System.Windows.Forms.Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -427,7 +432,7 @@ Partial Public Class Form1
                 End If
             End If
         Else
-            zmensuje_se = False : rozraduje_se = False : zmen_stavy() : tmr.Enabled = False
+            zmensuje_se = False : rozraduje_se = False : zmen_stavy() : tmr.Enabled = False : existujici_soubory.Clear() : file_overwrite = False
         End If
 
     End Sub

@@ -16,22 +16,22 @@ Partial Public Class Form1
 
             Dim bmp As Bitmap
             Dim EncoderParms As Imaging.EncoderParameters
-            Dim str As New FileStream(lvImage.FocusedItem.Name, FileMode.Open)
-            bmp = New Bitmap(str)
-            bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
+            Using str As New FileStream(lvImage.FocusedItem.Name, FileMode.Open)
+                bmp = New Bitmap(str)
+                bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
 
-            ' Each rotation re-encodes as JPEG at quality kvalita_uprav, whatever the source
-            ' extension, so repeated rotations lose detail.
-            Dim ep1 As New Imaging.EncoderParameter(Imaging.Encoder.Quality, kvalita_uprav)
-            Dim ici As Imaging.ImageCodecInfo = GetEncoderInfo("image/jpeg")
+                ' Each rotation re-encodes as JPEG at quality kvalita_uprav, whatever the source
+                ' extension, so repeated rotations lose detail.
+                Dim ep1 As New Imaging.EncoderParameter(Imaging.Encoder.Quality, kvalita_uprav)
+                Dim ici As Imaging.ImageCodecInfo = GetEncoderInfo("image/jpeg")
 
-            EncoderParms = New Imaging.EncoderParameters(1)
-            EncoderParms.Param(0) = ep1
+                EncoderParms = New Imaging.EncoderParameters(1)
+                EncoderParms.Param(0) = ep1
 
-            bmp.Save(lvImage.FocusedItem.Name & "$", ici, EncoderParms)
+                bmp.Save(lvImage.FocusedItem.Name & "$", ici, EncoderParms)
 
-            bmp.Dispose()
-            str.Close()
+                bmp.Dispose()
+            End Using
 
             ' The original is deleted only after the temporary file exists.
             If File.Exists(lvImage.FocusedItem.Name & "$") Then
@@ -58,20 +58,20 @@ Partial Public Class Form1
         If lvImage.Items.Count > 0 Then
             Dim bmp As Bitmap
             Dim EncoderParms As Imaging.EncoderParameters
-            Dim str As New FileStream(lvImage.FocusedItem.Name, FileMode.Open)
-            bmp = New Bitmap(str)
-            bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
+            Using str As New FileStream(lvImage.FocusedItem.Name, FileMode.Open)
+                bmp = New Bitmap(str)
+                bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
 
-            Dim ep1 As New Imaging.EncoderParameter(Imaging.Encoder.Quality, kvalita_uprav)
-            Dim ici As Imaging.ImageCodecInfo = GetEncoderInfo("image/jpeg")
+                Dim ep1 As New Imaging.EncoderParameter(Imaging.Encoder.Quality, kvalita_uprav)
+                Dim ici As Imaging.ImageCodecInfo = GetEncoderInfo("image/jpeg")
 
-            EncoderParms = New Imaging.EncoderParameters(1)
-            EncoderParms.Param(0) = ep1
+                EncoderParms = New Imaging.EncoderParameters(1)
+                EncoderParms.Param(0) = ep1
 
-            bmp.Save(lvImage.FocusedItem.Name & "$", ici, EncoderParms)
+                bmp.Save(lvImage.FocusedItem.Name & "$", ici, EncoderParms)
 
-            bmp.Dispose()
-            str.Close()
+                bmp.Dispose()
+            End Using
 
             If File.Exists(lvImage.FocusedItem.Name & "$") Then
                 File.Delete(lvImage.FocusedItem.Name)
@@ -201,6 +201,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub lblInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblInfo.Click
+        If lvImage.FocusedItem Is Nothing Then Exit Sub
         Dim proc As New Process
         ' Opens the focused file with the program the shell associates with it.
         proc.StartInfo.FileName = lvImage.FocusedItem.Name
@@ -448,7 +449,7 @@ Partial Public Class Form1
     Private Sub txtDescW_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDescW.LostFocus
         ' In "%" mode the width box holds a percentage, capped at 100.
         If cbSizeProc.Items(cbSizeProc.SelectedIndex) = "%" Then
-            If txtDescW.Text > 100 Then txtDescW.Text = 100
+            If IsNumeric(txtDescW.Text) AndAlso txtDescW.Text > 100 Then txtDescW.Text = 100
         End If
     End Sub
 

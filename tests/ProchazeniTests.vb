@@ -114,8 +114,11 @@ Public Class ProchazeniTests
         Dim zpravy As List(Of String) = Odpovidej(Sub() f.tbOnWdtHgt.PerformClick(), DialogResult.Cancel)
         Assert.StartsWith("Ve složce miniatury 1 soubor již existuje.", zpravy.Single)
         Assert.True(File.Exists(slozka & "land.jpg"))
+        Obrazek(slozka & "novy.png", 30, 50, Imaging.ImageFormat.Png)
+        f.tbRefresh.PerformClick()
         Dobehni(f, AddressOf f.tbOnWdtHgt.PerformClick, DialogResult.Yes)
         Assert.False(File.Exists(slozka & "land.jpg"))
+        Assert.True(File.Exists(slozka & "Na výšku" & Path.DirectorySeparatorChar & "novy.png"))
         Assert.Equal(New Size(40, 30), Rozmer(slozka & "Na šířku" & Path.DirectorySeparatorChar & "land.jpg"))
     End Sub
 End Class

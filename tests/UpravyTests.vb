@@ -56,11 +56,14 @@ Public Class UpravyTests
         f.txtOkrajWdt.Text = "10"
         f.clr.Color = Color.Red
         Odpovidej(Sub() f.cmdColor.PerformClick())
+        Velikost(f, 1, 0, "", "600")
         Davka(f)
-        Dim okraj As Color = Barva(miniatury & "land.jpg", 3, 150)
-        Assert.True(okraj.R > 200 AndAlso okraj.B < 60, okraj.ToString)
-        Assert.True(JeModra(Barva(miniatury & "land.jpg", 200, 150)))
+        For Each okraj As Color In {Barva(miniatury & "land.jpg", 3, 300), Barva(miniatury & "land.jpg", 796, 300)}
+            Assert.True(okraj.R > 200 AndAlso okraj.B < 60, okraj.ToString)
+        Next
+        Assert.True(JeModra(Barva(miniatury & "land.jpg", 400, 300)))
 
+        Velikost(f, 0, 0, Nothing, Nothing)
         f.chkOkraj.Checked = False
         f.chkCreateDate.Checked = True
         f.rdTextAlBR.Checked = True
@@ -81,11 +84,15 @@ Public Class UpravyTests
     <Fact>
     Public Sub KontrolyPredSpustenimAZastaveni()
         Dim f As Form1 = Pokracuj(slozka)
-        Velikost(f, 1, 0, "", "")
+        Velikost(f, 1, 0, "x", "")
         Assert.Equal({"Nejprve zadejte alespoň jeden rozměr!"}, Davka(f))
         Velikost(f, 1, 1, "150", "")
         Assert.Equal({"Maximálně 100%"}, Davka(f))
         Assert.False(Directory.Exists(miniatury))
+        Vyvolej(f.txtDescW, "LostFocus", EventArgs.Empty)
+        Assert.Equal("100", f.txtDescW.Text)
+        f.txtDescW.Text = ""
+        Vyvolej(f.txtDescW, "LostFocus", EventArgs.Empty)
 
         Velikost(f, 0, 0, Nothing, Nothing)
         Davka(f)
@@ -94,16 +101,22 @@ Public Class UpravyTests
         Assert.StartsWith("Ve složce miniatury 3 soubory již existuje.", otazka)
         Davka(f, DialogResult.No)
         Assert.Equal(New Size(10, 10), Rozmer(miniatury & "land.jpg"))
+        File.Delete(miniatury & "sq.bmp")
         Davka(f, DialogResult.Yes)
         Assert.Equal(New Size(400, 300), Rozmer(miniatury & "land.jpg"))
+        Assert.True(File.Exists(miniatury & "sq.bmp"))
 
-        Directory.Delete(miniatury, True)
-        f.cmdPlay.PerformClick()
+        Obrazek(miniatury & "land.jpg", 10, 10, Imaging.ImageFormat.Jpeg)
+        Velikost(f, 1, 1, "150", "")
+        Assert.Equal("Maximálně 100%", Davka(f, DialogResult.Yes).Last)
+        Velikost(f, 0, 0, Nothing, Nothing)
+        Assert.Equal(otazka, Odpovidej(Sub() f.cmdPlay.PerformClick(), DialogResult.Yes).Single)
         Assert.Equal("Zastavit", f.cmdPlay.Text)
         f.cmdPlay.PerformClick()
         Assert.Empty(Odpovidej(Sub() Cekej(Function() False, 1)))
         Assert.Equal("Spustit", f.cmdPlay.Text)
-        Assert.Empty(Directory.GetFiles(miniatury))
+        Assert.Equal(otazka, Davka(f, DialogResult.No).First)
+        Assert.Equal(New Size(10, 10), Rozmer(miniatury & "land.jpg"))
     End Sub
 
     <Fact>
