@@ -404,6 +404,9 @@ Partial Public Class Form1
                         reg.SetValue("ImageSizeType", cbBasSize.SelectedIndex)
 
                         Dim ix As ListViewItem
+                        ' Each start collects the names and asks again, whatever a stopped or refused
+                        ' start left behind.
+                        existujici_soubory.Clear() : file_overwrite = False
                         For Each ix In lvImage.Items
                             If IO.File.Exists(stPath.Text & "miniatury\" & ix.Text) Then
                                 existujici_soubory.Add(ix.Text)
@@ -424,7 +427,6 @@ Partial Public Class Form1
 
                         Else
                             MessageBox.Show("Maximálně 100%", System.Windows.Forms.Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                            existujici_soubory.Clear() : file_overwrite = False
                         End If
                     Else
                         MessageBox.Show("Nejprve zadejte alespoň jeden rozměr!", System.Windows.Forms.Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -432,7 +434,7 @@ Partial Public Class Form1
                 End If
             End If
         Else
-            zmensuje_se = False : rozraduje_se = False : zmen_stavy() : tmr.Enabled = False : existujici_soubory.Clear() : file_overwrite = False
+            zmensuje_se = False : rozraduje_se = False : zmen_stavy() : tmr.Enabled = False
         End If
 
     End Sub

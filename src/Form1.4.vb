@@ -215,6 +215,7 @@ Partial Public Class Form1
     Private Sub tbOnWdtHgt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbOnWdtHgt.Click
         If Not rozraduje_se Then
             If lvImage.Items.Count > 0 Then
+                existujici_soubory.Clear() : file_overwrite = False
                 For Each l As ListViewItem In lvImage.Items
                     ' Collects names already present in either target folder, so the user is asked
                     ' once for all of them.
