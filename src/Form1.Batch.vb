@@ -101,7 +101,7 @@ Partial Public Class Form1
         ' gives pomer 1.333, newH 800 and newW 600, returned as {800, 600}.
         Return {CInt(newH), CInt(newW)}
     End Function
-    Public Function ludva() As Boolean
+    Public Function ThumbnailCallback() As Boolean
         Return False
     End Function
     ''' <summary>

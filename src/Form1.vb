@@ -61,7 +61,7 @@ Partial Public Class Form1
     ''' GetThumbnailImage requires an abort delegate argument, so one instance is created here and
     ''' reused for every thumbnail call.
     ''' </summary>
-    Private myCallback As New System.Drawing.Image.GetThumbnailImageAbort(AddressOf ludva)
+    Private myCallback As New System.Drawing.Image.GetThumbnailImageAbort(AddressOf ThumbnailCallback)
 
     ''' <summary>
     ''' Each row is width, height, label. The integer literals are stored as strings, so callers
