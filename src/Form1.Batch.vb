@@ -241,9 +241,9 @@ Partial Public Class Form1
     ''' can carry a creation time newer than its content.
     ''' </summary>
     Private Function datumVytvoreni(ByVal f As FileInfo) As Date
-        Dim d1 As Object = f.CreationTime
-        Dim d2 As Object = f.LastAccessTime
-        Dim d3 As Object = f.LastWriteTime
+        Dim d1 As Date = f.CreationTime
+        Dim d2 As Date = f.LastAccessTime
+        Dim d3 As Date = f.LastWriteTime
 
         If d2 < d1 Then d1 = d2
         If d3 < d1 Then d1 = d3
@@ -299,9 +299,6 @@ Partial Public Class Form1
             Using fs As New FileStream(lvImage.FocusedItem.Name, FileMode.Open)
                 Dim FI As New FileInfo(lvImage.FocusedItem.Name)
                 Dim imgo As Bitmap = New Bitmap(fs)
-                Dim imgo2 As New Bitmap(200, 150)
-                Dim G As Graphics = Graphics.FromImage(imgo2)
-                Dim newMout() As Integer = upravit_velikost(imgo.Width, imgo.Height, 200, 150, imgo.HorizontalResolution, imgo.VerticalResolution, False)
                 Dim newM() As Integer = upravit_velikost(imgo.Width, imgo.Height, 200, 150, imgo.HorizontalResolution, imgo.VerticalResolution, False)
                 Dim imgo3 As New Bitmap(newM(0), newM(1))
                 Dim G2 As Graphics = Graphics.FromImage(imgo3)
@@ -315,7 +312,7 @@ Partial Public Class Form1
                 lblInfoRes.Text = imgo.HorizontalResolution & " dpi"
                 lblInfoSize.Text = fsize(FI.Length)
                 lblInfoCreated.Text = FI.CreationTime.ToString("d.M.yyyy HH:mm")
-                G.Dispose() : G2.Dispose() : imgo2.Dispose() : imgo.Dispose()
+                G2.Dispose() : imgo.Dispose()
             End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Chyba", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -40,10 +40,10 @@ Partial Public Class Form1
                 SHOWimgPrev()
                 ' AfterRotating setting: after rotating, step back (tbARBack) or forward
                 ' (tbARFront) in the list.
-                If tbARBack.Checked() = True Then
+                If tbARBack.Checked = True Then
                     pozZpet()
                 End If
-                If tbARFront.Checked() = True Then
+                If tbARFront.Checked = True Then
                     pozVpred()
                 End If
             End If
@@ -77,10 +77,10 @@ Partial Public Class Form1
                 File.Delete(lvImage.FocusedItem.Name)
                 File.Move(lvImage.FocusedItem.Name & "$", lvImage.FocusedItem.Name)
                 SHOWimgPrev()
-                If tbARBack.Checked() = True Then
+                If tbARBack.Checked = True Then
                     pozZpet()
                 End If
-                If tbARFront.Checked() = True Then
+                If tbARFront.Checked = True Then
                     pozVpred()
                 End If
             End If
@@ -298,23 +298,23 @@ Partial Public Class Form1
         ' AfterRotating: 0 = stay, 1 = back, 2 = forward. Exactly one of the three buttons stays
         ' checked.
         reg.SetValue("AfterRotating", 0)
-        tbARNot.Checked() = True
-        tbARBack.Checked() = False
-        tbARFront.Checked() = False
+        tbARNot.Checked = True
+        tbARBack.Checked = False
+        tbARFront.Checked = False
     End Sub
 
     Private Sub tbARBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbARBack.Click
         reg.SetValue("AfterRotating", 1)
-        tbARNot.Checked() = False
-        tbARBack.Checked() = True
-        tbARFront.Checked() = False
+        tbARNot.Checked = False
+        tbARBack.Checked = True
+        tbARFront.Checked = False
     End Sub
 
     Private Sub tbARFront_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbARFront.Click
         reg.SetValue("AfterRotating", 2)
-        tbARNot.Checked() = False
-        tbARBack.Checked() = False
-        tbARFront.Checked() = True
+        tbARNot.Checked = False
+        tbARBack.Checked = False
+        tbARFront.Checked = True
     End Sub
 
     ''' <summary>
@@ -484,7 +484,7 @@ Module Module1
             pos += 1
         End While
         If pos = 0 Then Return siz & " " & sizes(0)
-        Return CDbl(Math.Round(siz * 1024, 2)) & " " & sizes(pos - 1)
+        Return Math.Round(siz * 1024, 2) & " " & sizes(pos - 1)
     End Function
 
 End Module
