@@ -22,15 +22,15 @@ Partial Public Class Form1
             reg = Registry.LocalMachine.CreateSubKey("Software\Drametor\" & Application.ProductName)
             pth = Directory.GetDirectoryRoot(Application.StartupPath)
         Else
-            'Naètení z registrù
+            'Načtení z registrů
             nacti_registry()
             ' The stored folder may no longer exist, so it falls back to the drive root.
             If Not Directory.Exists(pth) Then pth = Directory.GetDirectoryRoot(Application.StartupPath)
         End If
         reg.SetValue("ProgramPath", Application.ExecutablePath)
-        'Naètení z registû
+        'Načtení z registrů
         inicializace()
-        'Naètení složky/obrázkù
+        'Načtení složky/obrázků
         nacti("", nacti_typ.Vse)
         tt.SetToolTip(lblInfo, "Otevřít")
     End Sub
