@@ -1,9 +1,4 @@
-Imports System.IO.Path
-Imports System.Drawing.Imaging
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Graphics
 Imports Microsoft.Win32
-Imports System.BitConverter
 
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
